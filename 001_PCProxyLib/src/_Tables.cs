@@ -122,5 +122,10 @@ namespace PCProxyLib
         /// dtIPInvTCPI
         /// </summary>
         dtIPInvTCPI = 22,
+        
+        /// <summary>
+        /// Table_Dlltoload
+        /// </summary>
+        Table_Dlltoload = 23,
     }
 }

@@ -1,0 +1,40 @@
+Imports System.Text.RegularExpressions
+
+Public Class SignInTests
+    <Fact>
+    Public Sub LoginKeepsCredentialsAndAWrongServerCodeFailsValidation()
+        Dim login As New frmLogin()
+        login.txtUserName.Text = "alice"
+        login.txtPassword.Text = "secret"
+        Click(login, "cmdOK_Click")
+        Assert.True(login.LoginSucceeded)
+        Assert.Equal("alice", gl_Username)
+        Assert.Equal("secret", gl_Password)
+
+        Global.torroTec.My.MyProject.Forms.frmtorroTec.OrgCode = SetOrgCode()
+        Dim validate As New frmValidate()
+        Click(validate, "frmValidate_Load")
+        Assert.Equal(Global.torroTec.My.MyProject.Forms.frmtorroTec.OrgCode, validate.txtLocalCode.Text)
+        validate.txtServerCode.Text = "1"
+        Click(validate, "cmdOK_Click")
+        Assert.False(validate.ValidateSucceeded)
+    End Sub
+
+    <Fact>
+    Public Sub CancelOnLoginIsNoLogin()
+        Dim login As New frmLogin()
+        Click(login, "cmdCancel_Click")
+        Assert.False(login.LoginSucceeded)
+    End Sub
+
+    <Fact>
+    Public Sub MakeCodeFollowsItsDocumentedExamples()
+        Assert.Equal("858", MakeCode("12", 3))
+        Assert.Equal("757", MakeCode("12"))
+    End Sub
+
+    <Fact>
+    Public Sub SetOrgCodeGivesDigits()
+        Assert.Matches(New Regex("^[0-9]+$"), SetOrgCode())
+    End Sub
+End Class
