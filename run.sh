@@ -3,7 +3,7 @@
 set -e
 cd "$(dirname "$0")"
 out=002_torroTec/src/bin/Debug/net48
-dotnet build -nologo -v q 002_torroTec/src
+dotnet build -nologo -v q -clp:ErrorsOnly 002_torroTec/src
 sh stubs/layout.sh "$out"
 export ProgramData="${ProgramData:-/ProgramData}"
 mkdir -p "$ProgramData/cydeTo"

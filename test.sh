@@ -2,8 +2,8 @@
 # Builds every part and runs the tests under Mono and Xvfb; ends with "N passed, N failed".
 set -e
 cd "$(dirname "$0")"
-dotnet build -nologo -v q 003_part/src
-dotnet build -nologo -v q 002_torroTec/tests
+dotnet build -nologo -v q -clp:ErrorsOnly 003_part/src
+dotnet build -nologo -v q -clp:ErrorsOnly 002_torroTec/tests
 out=002_torroTec/tests/bin/Debug/net48
 sh stubs/layout.sh "$out"
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
