@@ -286,9 +286,9 @@ Module Utils
     End Structure
 
     ''' <summary>
-    ''' TheCmd and TheArgs are used only when both are non-empty. Otherwise strCmd is run as a file
-    ''' name with no arguments. Returns True once the process has started, even if the wait times
-    ''' out. A failure to start returns False and sets LastError.
+    ''' TheCmd is run with TheArgs, which may be empty, whenever TheCmd is non-empty. Otherwise
+    ''' strCmd is run as a file name with no arguments. Returns True once the process has started,
+    ''' even if the wait times out. A failure to start returns False and sets LastError.
     ''' </summary>
     Public Function DoProcess(ByRef strCmd As String, ByRef ShowWindow As System.Diagnostics.ProcessWindowStyle, ByVal valWait_msec As Long, Optional ByVal TheCmd As String = "", Optional ByVal TheArgs As String = "") As Boolean
         On Error GoTo ProcessError
@@ -298,7 +298,7 @@ Module Utils
         DoProcess = False
         strFileName = strCmd
 
-        If TheCmd <> "" And TheArgs <> "" Then
+        If TheCmd <> "" Then
             oProcess.StartInfo.FileName = TheCmd
             oProcess.StartInfo.Arguments = TheArgs
         Else
