@@ -528,9 +528,8 @@ ErrHnd:
             ' characters.
             strPath = Space(MAX_PATH)
             lngRetVal = SHELL32_GetFolderPath(0, lngCSIDL, 0, 0, strPath)
-            ' The returned string still holds the NUL terminator and the unused padding, so pass
-            ' it through Clean before use.
-            GetSpecialFolderByCLSID = strPath
+            ' The buffer still holds the NUL terminator and the unused padding: Clean cuts them off.
+            GetSpecialFolderByCLSID = Clean(strPath)
         Catch
             GetSpecialFolderByCLSID = ""
         End Try
