@@ -6,7 +6,7 @@ dotnet build -nologo -v q -clp:ErrorsOnly 003_part/src
 dotnet build -nologo -v q -clp:ErrorsOnly 002_torroTec/tests
 out=002_torroTec/tests/bin/Debug/net48
 sh stubs/layout.sh "$out"
-runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
+runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 log=$(mktemp)
 status=0
 PATH="/System32:$PATH" MONO_IOMAP=all xvfb-run -a mono "$runner" "$out/torroTec.Tests.dll" -noshadow > "$log" 2>&1 || status=$?
