@@ -1,5 +1,5 @@
 ' Stand-in for the Inet ActiveX control (AxInetCtlsObjects.AxInet): OpenURL does a real HTTP GET
-' through the default proxy and returns the body. The control keeps no state.
+' through the default proxy (http_proxy) and returns the body. The control keeps no state.
 Imports System.ComponentModel
 Imports System.Net
 Imports System.Windows.Forms
@@ -14,7 +14,6 @@ Namespace AxInetCtlsObjects
 
         Public Function OpenURL(ByVal url As String, ByVal dataType As Integer) As String
             Using client As New WebClient()
-                client.Proxy = WebRequest.DefaultWebProxy
                 Return client.DownloadString(url)
             End Using
         End Function

@@ -19,12 +19,6 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
             labels(index) = label
         End Sub
 
-        Default Public ReadOnly Property Item(ByVal index As Short) As Label
-            Get
-                Return labels(index)
-            End Get
-        End Property
-
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
