@@ -7,13 +7,13 @@ Friend Class frmLogin
 
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
         LoginSucceeded = False
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
         gl_Username = txtUserName.Text
         gl_Password = txtPassword.Text
         LoginSucceeded = True
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -8,7 +8,7 @@ Friend Class frmValidate
 	
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
         ValidateSucceeded = False
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
@@ -18,7 +18,7 @@ Friend Class frmValidate
         Else
             ValidateSucceeded = False
         End If
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub frmValidate_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

@@ -28,6 +28,21 @@ Public Class SignInTests
     End Sub
 
     <Fact>
+    Public Sub TheFormBehindTheSignInDialogsTakesClicksOnceTheyEnd()
+        Using main As New System.Windows.Forms.Form(), login As New frmLogin(), validate As New frmValidate()
+            main.Show()
+            For Each dialog As System.Windows.Forms.Form In {login, validate}
+                Using answer As New System.Windows.Forms.Timer() With {.Interval = 50}
+                    AddHandler answer.Tick, Sub() If dialog.Visible Then Click(dialog, "cmdCancel_Click")
+                    answer.Start()
+                    dialog.ShowDialog()
+                End Using
+                Assert.True(main.Enabled)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MakeCodeFollowsItsDocumentedExamples()
         Assert.Equal("858", MakeCode("12", 3))
         Assert.Equal("757", MakeCode("12"))
