@@ -45,7 +45,7 @@ Friend Module FormDriver
                                                 Click(open, "cmdCancel_Click")
                                             ElseIf TypeOf open Is frmValidate Then
                                                 DirectCast(open, frmValidate).ValidateSucceeded = True
-                                                open.Hide()
+                                                open.Close()
                                             ElseIf open IsNot form Then
                                                 open.Close()
                                             End If
