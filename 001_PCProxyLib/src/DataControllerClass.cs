@@ -199,6 +199,6 @@ namespace PCProxyLib {
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [DispId(33)]
-        public virtual extern void GetInstaceID([In] [MarshalAs(UnmanagedType.BStr)] ref string pGUID);
+        public virtual extern void GetInstaceID([In] [Out] [MarshalAs(UnmanagedType.BStr)] ref string pGUID);
     }
 }
