@@ -155,6 +155,7 @@ ExitHandler:
         myFileW = Nothing
         Exit Sub
 ErrHandler:
+        lstResults.Items.Add(Now() & " - " & Err.Description)
         Resume ExitHandler
     End Sub
     Private Sub btnService_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnService.Click
@@ -420,7 +421,7 @@ ErrHandler:
         frmLogin.ShowDialog()
         If frmLogin.LoginSucceeded = True Then
 
-            xml = ctrlInet.OpenURL("http://www.filterservice.example/ValidateUser.aspx?u=" & gl_Username & "&p=" & gl_Password & "&c=" & OrgCode, 0)
+            xml = ctrlInet.OpenURL("https://www.filterservice.example/ValidateUser.aspx?u=" & Uri.EscapeDataString(gl_Username) & "&p=" & Uri.EscapeDataString(gl_Password) & "&c=" & OrgCode, 0)
         End If
 ExitHandler:
 
@@ -465,7 +466,7 @@ ErrHandler:
             fname = System.Environment.SystemDirectory & "\" & fname
             fname1 = System.Environment.SystemDirectory & "\" & fname1
             If System.IO.File.Exists(fname) Then
-                System.IO.File.Copy(fname, fname1)
+                System.IO.File.Copy(fname, fname1, True)
             End If
 
             rc = dc1.Load()
@@ -476,7 +477,7 @@ ErrHandler:
             End If
 
         Catch ex As Exception
-
+            lstResults.Items.Add(Now() & " - " & ex.Message)
         End Try
 
     End Sub

@@ -83,7 +83,6 @@ Public Class DriverAndIniTests
 
     <Fact>
     Public Sub LoadIniCopiesTheDatFileAndReloads()
-        WriteLines(IniFile)
         WriteLines(DatFile, "[Table_Dlltoload]", "dlltoload=D:\nwmedia.dll")
         Click(form, "btnLoadINI_Click")
         WriteLines(DatFile)

@@ -34,14 +34,19 @@ Friend Module FormDriver
     End Sub
 
     ''' <summary>
-    ''' Runs the main form's Load behind the sign-in: the Login dialog is cancelled and the Validate
-    ''' dialog is taken as passed, with no code entered; any message box is closed.
+    ''' Runs the main form's Load behind the sign-in: the Login dialog is cancelled, or sent with the
+    ''' user and password given, and the Validate dialog is taken as passed, with no code entered; any
+    ''' message box is closed.
     ''' </summary>
-    Friend Sub LoadBehindSignIn(ByVal form As frmtorroTec)
+    Friend Sub LoadBehindSignIn(ByVal form As frmtorroTec, Optional ByVal user As String = Nothing, Optional ByVal password As String = Nothing)
         Using answer As New Timer() With {.Interval = 50}
             AddHandler answer.Tick, Sub()
                                         For Each open As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                            If TypeOf open Is frmLogin Then
+                                            If TypeOf open Is frmLogin AndAlso user IsNot Nothing Then
+                                                DirectCast(open, frmLogin).txtUserName.Text = user
+                                                DirectCast(open, frmLogin).txtPassword.Text = password
+                                                Click(open, "cmdOK_Click")
+                                            ElseIf TypeOf open Is frmLogin Then
                                                 Click(open, "cmdCancel_Click")
                                             ElseIf TypeOf open Is frmValidate Then
                                                 DirectCast(open, frmValidate).ValidateSucceeded = True

@@ -1,3 +1,6 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
 Imports System.Text.RegularExpressions
 
 Public Class SignInTests
@@ -18,6 +21,26 @@ Public Class SignInTests
         validate.txtServerCode.Text = "1"
         Click(validate, "cmdOK_Click")
         Assert.False(validate.ValidateSucceeded)
+    End Sub
+
+    <Fact>
+    Public Sub LoginSendsTheCredentialsOnlyThroughAnEncryptedConnection()
+        Dim proxy As New TcpListener(IPAddress.Loopback, 0)
+        proxy.Start()
+        Dim requestLine As Task(Of String) = Task.Run(Function()
+                                                          Using client As TcpClient = proxy.AcceptTcpClient(), reader As New StreamReader(client.GetStream())
+                                                              Return reader.ReadLine()
+                                                          End Using
+                                                      End Function)
+        Dim before As IWebProxy = WebRequest.DefaultWebProxy
+        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", DirectCast(proxy.LocalEndpoint, IPEndPoint).Port)
+        Try
+            LoadBehindSignIn(New frmtorroTec(), "alice", "secret")
+        Finally
+            WebRequest.DefaultWebProxy = before
+            proxy.Stop()
+        End Try
+        Assert.StartsWith("CONNECT www.filterservice.example:443 ", requestLine.Result)
     End Sub
 
     <Fact>
