@@ -16,10 +16,10 @@ Partial Friend Class frmtorroTec
     Private Sub btnOpendll_Click()
 
         If btnOpenClosedll.Text = "Open dll" Then
-            ovxdLP.Action(104, 256, 256, 256, 256, 256, 255)
+            ovxdLP.Action(IO_CONTROL_CODE_ALLOW_ALL, 256, 256, 256, 256, 256, 255)
             btnOpenClosedll.PerformClick()
         Else
-            ovxdLP.Action(102, 256, 256, 256, 256, 256, 255)
+            ovxdLP.Action(IO_CONTROL_CODE_REMOVE_ALL, 256, 256, 256, 256, 256, 255)
             btnOpenClosedll.PerformClick()
         End If
     End Sub
@@ -140,7 +140,7 @@ ErrHandler:
         On Error GoTo ErrHandler
         Dim i As Short
         Dim OutLocalFolder As String
-        OutLocalFolder = GetSpecialFolderByCLSID(35) + "\cydeTo"
+        OutLocalFolder = GetSpecialFolderByCLSID(CSIDL_COMMON_APPDATA) + "\cydeTo"
 
         Dim OUTFile = OutLocalFolder + "\_OutError.txt"
         Dim myFileH As New FileStream(OUTFile, FileMode.Create, FileAccess.Write)
@@ -160,7 +160,7 @@ ErrHandler:
     End Sub
     Private Sub btnService_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnService.Click
         Try
-            If CheckService("nwmedia") Then
+            If CheckService(NWMEDIA_SERVICE) Then
                 If IsModuleRunning() <= 0 Then
                     If MsgBox("Service is stopped, do you want to start it?", MsgBoxStyle.YesNo, "cydeTo Monitor") = MsgBoxResult.Yes Then
                         StartService()
@@ -219,12 +219,12 @@ ErrHandler:
         If temp <> "" Then
             lstResults.Items.Add(Now() & " - " & temp)
         End If
-        ovxdLP.Action(124, RecvBuff, 0, 0, 0, 0, 0)
-        If RecvBuff = 770 Then
+        ovxdLP.Action(IO_CONTROL_CYDETO_CHECKALIVE, RecvBuff, 0, 0, 0, 0, 0)
+        If RecvBuff = CHECK_ALIVE Then
             lstResults.Items.Add(Now() & " - dll is Alive")
 
             RecvBuff = 0
-            ovxdLP.Action(145, RecvBuff, 0, 0, 0, 0, 0)
+            ovxdLP.Action(IO_CONTROL_CYDETO_CHECKSTATUS, RecvBuff, 0, 0, 0, 0, 0)
             inistr = "0" & CStr(RecvBuff)
 
             i = Len(inistr)
@@ -266,21 +266,21 @@ ErrHandler:
     End Sub
     Private Sub btnOpenClosedll_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnOpenClosedll.Click
         If btnOpenClosedll.Text = "Open dll" Then
-            ovxdLP.Action(104, 256, 256, 256, 256, 256, 255)
+            ovxdLP.Action(IO_CONTROL_CODE_ALLOW_ALL, 256, 256, 256, 256, 256, 255)
             btnOpenClosedll.Text = "Block dll"
         Else
-            ovxdLP.Action(102, 256, 256, 256, 256, 256, 255)
+            ovxdLP.Action(IO_CONTROL_CODE_REMOVE_ALL, 256, 256, 256, 256, 256, 255)
             btnOpenClosedll.Text = "Open dll"
         End If
     End Sub
     Private Sub frmtorroTec_Disposed()
 
-        ovxdLP.Action(103, 0, 0, 0, 0, 0, 0)
+        ovxdLP.Action(IO_CONTROL_CODE_DEBUG_MODE, 0, 0, 0, 0, 0, 0)
 
     End Sub
     Private Sub frmtorroTec_Load()
 
-        ovxdLP.Action(103, 1, 1, 1, 1, 1, 1)
+        ovxdLP.Action(IO_CONTROL_CODE_DEBUG_MODE, 1, 1, 1, 1, 1, 1)
 
     End Sub
     Private Sub StartService()
@@ -327,8 +327,8 @@ ErrHandler:
     End Sub
     Private Sub frmtorroTec_Disposed1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
 
-        ovxdLP.Action(103, 0, 0, 0, 0, 0, 0)
-        ovxdLP.Action(102, 256, 256, 256, 256, 256, 255)
+        ovxdLP.Action(IO_CONTROL_CODE_DEBUG_MODE, 0, 0, 0, 0, 0, 0)
+        ovxdLP.Action(IO_CONTROL_CODE_REMOVE_ALL, 256, 256, 256, 256, 256, 255)
 
         End
 
@@ -379,15 +379,15 @@ ErrHandler:
 
                 End If
                 Dim RecvBuff As Integer
-                ovxdLP.Action(124, RecvBuff, 0, 0, 0, 0, 0)
-                If RecvBuff = 770 Then
+                ovxdLP.Action(IO_CONTROL_CYDETO_CHECKALIVE, RecvBuff, 0, 0, 0, 0, 0)
+                If RecvBuff = CHECK_ALIVE Then
                     lstResults.Items.Add(Now() & " - dll is Alive")
-                    ovxdLP.Action(103, 1, 1, 1, 1, 1, 1)
+                    ovxdLP.Action(IO_CONTROL_CODE_DEBUG_MODE, 1, 1, 1, 1, 1, 1)
                 Else
                     lstResults.Items.Add(Now() & " - dll does not respond")
                 End If
             Else
-                If CheckService("nwmedia") Then
+                If CheckService(NWMEDIA_SERVICE) Then
                     lstResults.Items.Add(Now() & " - Service stopped")
                 Else
                     lstResults.Items.Add(Now() & " - Service is NOT Installed")
@@ -448,8 +448,8 @@ ErrHandler:
     End Function
     Private Sub Form_Terminate_Renamed()
 
-        ovxdLP.Action(103, 0, 0, 0, 0, 0, 0)
-        ovxdLP.Action(102, 256, 256, 256, 256, 256, 255)
+        ovxdLP.Action(IO_CONTROL_CODE_DEBUG_MODE, 0, 0, 0, 0, 0, 0)
+        ovxdLP.Action(IO_CONTROL_CODE_REMOVE_ALL, 256, 256, 256, 256, 256, 255)
 
         End
 
