@@ -2,7 +2,7 @@ Option Explicit On
 Module Utils
     ' for 32 bit processor
     Public Declare Function WaitForSingleObject Lib "kernel32" (ByVal hHandle As Integer, ByVal dwMilliseconds As Integer) As Integer
-    Public Declare Function CreateProcess Lib "kernel32" Alias "CreateProcessA" (ByVal lpApplicationName As String, ByVal lpCommandLine As String, ByRef lpProcessAttributes As SECURITY_ATTRIBUTES, ByRef lpThreadAttributes As SECURITY_ATTRIBUTES, ByVal bInheritHandles As Integer, ByVal dwCreationFlags As Integer, ByRef lpEnvironment As Object, ByVal lpCurrentDriectory As String, ByRef lpStartupInfo As STARTUPINFO, ByRef lpProcessInformation As PROCESS_INFORMATION) As Integer
+    Public Declare Function CreateProcess Lib "kernel32" Alias "CreateProcessA" (ByVal lpApplicationName As String, ByVal lpCommandLine As String, ByRef lpProcessAttributes As SECURITY_ATTRIBUTES, ByRef lpThreadAttributes As SECURITY_ATTRIBUTES, ByVal bInheritHandles As Integer, ByVal dwCreationFlags As Integer, ByRef lpEnvironment As Object, ByVal lpCurrentDirectory As String, ByRef lpStartupInfo As STARTUPINFO, ByRef lpProcessInformation As PROCESS_INFORMATION) As Integer
     Public Declare Function TerminateProcess Lib "kernel32" (ByVal hProcess As Integer, ByVal uExitCode As Integer) As Integer
     Public Const CSIDL_COMMON_APPDATA = (&H23)
     Public Const NWMEDIA_SERVICE As String = "nwmedia"
@@ -335,7 +335,7 @@ ProcessError:
             'Get your info with one simple line of code
             Dim oFvi As FileVersionInfo = FileVersionInfo.GetVersionInfo(pstrFileName)
             'Save the version info as a string
-            GetFileVersionInformation = CStr(oFvi.ProductVersion)
+            GetFileVersionInformation = oFvi.ProductVersion
         Catch
             ' Failure returns the literal "Error" with the reason in LastError, so callers must
             ' compare against it rather than expect an exception.
@@ -376,20 +376,20 @@ ProcessError:
     ''' caller too. If a NUL is found in a string longer than 32767 characters, the Short counters
     ''' overflow and the error path returns Nothing.
     ''' </summary>
-    Public Function Clean(ByRef str_Renamed As String) As String
+    Public Function Clean(ByRef strText As String) As String
 
         On Error GoTo ErrHnd
         Dim tmps As Short, nulIndex As Object, I As Short
-        nulIndex = InStr(1, str_Renamed, Chr(0))
+        nulIndex = InStr(1, strText, Chr(0))
         If nulIndex > 0 Then
             tmps = nulIndex
-            For I = tmps To Len(str_Renamed)
-                Mid(str_Renamed, I, 1) = " "
+            For I = tmps To Len(strText)
+                Mid(strText, I, 1) = " "
             Next I
         End If
         'remove all spaces
-        str_Renamed = Trim(str_Renamed)
-        Clean = str_Renamed
+        strText = Trim(strText)
+        Clean = strText
 ErrExit:
         Exit Function
 ErrHnd:

@@ -98,7 +98,7 @@ ErrHandler:
     End Sub
     Private Sub btnRemovedll_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnRemovedll.Click
         Dim removed As Boolean
-        Dim mystr1 As String
+        Dim outcome As String
         Dim dc, dc1 As DataController
         Dim dt As PCProxyLib.DataTable
         Dim err As String
@@ -106,11 +106,11 @@ ErrHandler:
 
             If btnRemovedll.Text = "Remove dll" Then
                 btnRemovedll.Text = "Restore dll"
-                mystr1 = "removed"
+                outcome = "removed"
                 removed = True
             Else
                 btnRemovedll.Text = "Remove dll"
-                mystr1 = "restored"
+                outcome = "restored"
                 removed = False
             End If
 
@@ -127,7 +127,7 @@ ErrHandler:
             If err <> "" Then
                 lstResults.Items.Add(Now() & " - Error saving: " & err)
             Else
-                lstResults.Items.Add(Now() & " - dll " & mystr1)
+                lstResults.Items.Add(Now() & " - dll " & outcome)
             End If
             LoadINIFile()
 
@@ -182,7 +182,7 @@ ErrHandler:
             lstResults.Items.Add(Now() & " - " & ex.Message)
         End Try
     End Sub
-    Private Function CheckService(ByVal Name_Renamed As String) As Boolean
+    Private Function CheckService(ByVal ServiceName As String) As Boolean
 
         Try
             Dim objWMIConn As Object
@@ -190,10 +190,10 @@ ErrHandler:
             Dim item As Object
 
             objWMIConn = GetObject("winmgmts:")
-            col = objWMIConn.ExecQuery("Select Name from Win32_Service where Name = '" & Name_Renamed & "'") 'Services
+            col = objWMIConn.ExecQuery("Select Name from Win32_Service where Name = '" & ServiceName & "'") 'Services
 
             For Each item In col
-                If LCase(item.Name) = LCase(Name_Renamed) Then CheckService = True
+                If LCase(item.Name) = LCase(ServiceName) Then CheckService = True
             Next
 
             col = Nothing
@@ -204,7 +204,7 @@ ErrHandler:
     Private Sub btnCheckdll_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnCheckdll.Click
         On Error GoTo ErrHandler
         Dim i As Short
-        Dim inistr As String
+        Dim statusDigits As String
         Dim RecvBuff As Integer
         Dim dc, dc1 As DataController
         Dim IsRedirector As Integer
@@ -215,9 +215,9 @@ ErrHandler:
         IsRedirector = dc.IsRedirector()
         dc1 = GetDataController()
         dt = dc1.GetTable(_Tables.Table_Dlltoload)
-        Dim temp As String = dt.GetString("dlltoload")
-        If temp <> "" Then
-            lstResults.Items.Add(Now() & " - " & temp)
+        Dim dll_name As String = dt.GetString("dlltoload")
+        If dll_name <> "" Then
+            lstResults.Items.Add(Now() & " - " & dll_name)
         End If
         ovxdLP.Action(IO_CONTROL_CYDETO_CHECKALIVE, RecvBuff, 0, 0, 0, 0, 0)
         If RecvBuff = CHECK_ALIVE Then
@@ -225,35 +225,35 @@ ErrHandler:
 
             RecvBuff = 0
             ovxdLP.Action(IO_CONTROL_CYDETO_CHECKSTATUS, RecvBuff, 0, 0, 0, 0, 0)
-            inistr = "0" & CStr(RecvBuff)
+            statusDigits = "0" & CStr(RecvBuff)
 
-            i = Len(inistr)
+            i = Len(statusDigits)
             If i > 0 Then
-                lstResults.Items.Add(Now() & " - Allow All " & Mid(inistr, i, 1))
+                lstResults.Items.Add(Now() & " - Allow All " & Mid(statusDigits, i, 1))
             End If
             i = i - 1
             If i > 0 Then
-                lstResults.Items.Add(Now() & " - Block All " & Mid(inistr, i, 1))
+                lstResults.Items.Add(Now() & " - Block All " & Mid(statusDigits, i, 1))
             End If
             i = i - 1
             If i > 0 Then
-                lstResults.Items.Add(Now() & " - Active List " & Mid(inistr, i, 1))
+                lstResults.Items.Add(Now() & " - Active List " & Mid(statusDigits, i, 1))
             End If
             i = i - 1
             If i > 0 Then
-                lstResults.Items.Add(Now() & " - Filtering level " & Mid(inistr, i, 1))
+                lstResults.Items.Add(Now() & " - Filtering level " & Mid(statusDigits, i, 1))
             End If
             i = i - 1
             If i > 0 Then
-                lstResults.Items.Add(Now() & " - Debug Mode " & Mid(inistr, i, 1))
+                lstResults.Items.Add(Now() & " - Debug Mode " & Mid(statusDigits, i, 1))
             End If
             i = i - 1
             If i > 0 Then
-                lstResults.Items.Add(Now() & " - href filtering " & Mid(inistr, i, 1))
+                lstResults.Items.Add(Now() & " - href filtering " & Mid(statusDigits, i, 1))
             End If
             i = i - 1
             If i > 0 Then
-                lstResults.Items.Add(Now() & " - Filtering mode " & Mid(inistr, i, 1))
+                lstResults.Items.Add(Now() & " - Filtering mode " & Mid(statusDigits, i, 1))
             End If
         Else
             lstResults.Items.Add(Now() & " - dll not responding")
@@ -310,7 +310,7 @@ ErrHandler:
     End Sub
     Private Sub btnVersions_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnVersions.Click
 
-        Dim fileInfoRec As FILEINFO, FileName As String
+        Dim FileName As String
 
         FileName = "C:\Program Files\Tornelia\cydeTo\cydeTo.exe"
         lstResults.Items.Add(Now() & " - cydeTo.exe: " & GetFileVersionInformation(FileName))
@@ -325,7 +325,7 @@ ErrHandler:
         lstResults.Items.Add(Now() & " - intvlp.exe: " & GetFileVersionInformation(FileName))
 
     End Sub
-    Private Sub frmtorroTec_Disposed1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+    Private Sub frmtorroTec_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
 
         ovxdLP.Action(IO_CONTROL_CODE_DEBUG_MODE, 0, 0, 0, 0, 0, 0)
         ovxdLP.Action(IO_CONTROL_CODE_REMOVE_ALL, 256, 256, 256, 256, 256, 255)
@@ -446,7 +446,7 @@ ErrHandler:
         Resume ExitHandler
 
     End Function
-    Private Sub Form_Terminate_Renamed()
+    Private Sub Form_Terminate()
 
         ovxdLP.Action(IO_CONTROL_CODE_DEBUG_MODE, 0, 0, 0, 0, 0, 0)
         ovxdLP.Action(IO_CONTROL_CODE_REMOVE_ALL, 256, 256, 256, 256, 256, 255)
@@ -458,15 +458,15 @@ ErrHandler:
         Dim rc As String
         Try
             Dim dc1 As DataController
-            Dim fname, fname1 As String
+            Dim datFile, iniFile As String
             dc1 = GetDataController()
-            fname = "nwmedia.dat"
-            fname1 = "nwmedia.ini"
+            datFile = "nwmedia.dat"
+            iniFile = "nwmedia.ini"
 
-            fname = System.Environment.SystemDirectory & "\" & fname
-            fname1 = System.Environment.SystemDirectory & "\" & fname1
-            If System.IO.File.Exists(fname) Then
-                System.IO.File.Copy(fname, fname1, True)
+            datFile = System.Environment.SystemDirectory & "\" & datFile
+            iniFile = System.Environment.SystemDirectory & "\" & iniFile
+            If System.IO.File.Exists(datFile) Then
+                System.IO.File.Copy(datFile, iniFile, True)
             End If
 
             rc = dc1.Load()
@@ -484,21 +484,18 @@ ErrHandler:
 
     Sub WD_QueryStatus()
 
-        Dim Returncode As Boolean
         Dim pStartState As Long
         Dim pCurrentState As Long
         Dim wd As WatchDog
         wd = GetWatchDog()
-        Dim IsWDInstalled, IsWDStarted As Integer
+        Dim IsWDInstalled As Integer
         IsWDInstalled = wd.GetServiceStatus(pStartState, pCurrentState)
         If IsWDInstalled = 0 Then
-            Returncode = False
             lstResults.Items.Add(Now() & " - no WD installed")
             Exit Sub
         End If
 
         If pStartState = 1 Then
-            Returncode = True
             lstResults.Items.Add(Now() & " - WD installed")
         Else
             lstResults.Items.Add(Now() & " - no WD installed")
@@ -517,17 +514,14 @@ ErrHandler:
 
     Private Sub btnRegLSP_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnRegLSP.Click
         Try
-            Dim bRegister As Boolean
             If btnRegLSP.Text = "Unreg LSP" Then
                 btnRegLSP.Text = "Reg LSP"
 
-                bRegister = False
                 DoProcess("", ProcessWindowStyle.Normal, 30000, GetSysDir() + "\intvlp.exe", "/uni_uEUm179225")
 
             Else
                 btnRegLSP.Text = "Unreg LSP"
 
-                bRegister = True
                 DoProcess("", ProcessWindowStyle.Normal, 30000, GetSysDir() + "\intvlp.exe", "")
             End If
 
@@ -540,17 +534,14 @@ ErrHandler:
 
     Private Sub btnRegLSP64_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRegLSP64.Click
         Try
-            Dim bRegister As Boolean
             If btnRegLSP64.Text = "Unreg LSP64" Then
                 btnRegLSP64.Text = "Reg LSP64"
 
-                bRegister = False
                 DoProcess("", ProcessWindowStyle.Normal, 30000, GetSysDir() + "\intvlp_x64.exe", "/uni_uEUm179225")
 
             Else
                 btnRegLSP64.Text = "Unreg LSP64"
 
-                bRegister = True
                 DoProcess("", ProcessWindowStyle.Normal, 30000, GetSysDir() + "\intvlp_x64.exe", "")
             End If
 
