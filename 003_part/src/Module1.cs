@@ -12,22 +12,22 @@ internal partial class Module1
     internal static int ExitGuard;
 
     [FixedAddressValueType]
-    internal static b.Progress.State StartupProgress;
+    internal static CrtImplementationDetails.Progress.State StartupProgress;
 
     [FixedAddressValueType]
     internal static bool IsInitialized;
 
     [FixedAddressValueType]
-    internal static b.Progress.State ShutdownProgress;
+    internal static CrtImplementationDetails.Progress.State ShutdownProgress;
 
     [FixedAddressValueType]
     internal static int ExitRegistered;
 
     [FixedAddressValueType]
-    internal static b.Progress.State DomainProgress;
+    internal static CrtImplementationDetails.Progress.State DomainProgress;
 
     [FixedAddressValueType]
-    internal static b.Progress.State ThreadProgress;
+    internal static CrtImplementationDetails.Progress.State ThreadProgress;
 
     [FixedAddressValueType]
     internal static uint __exit_list_size_app_domain;
@@ -47,32 +47,32 @@ internal partial class Module1
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* ConstructString(std.ScopedValue* param0);
+    public static extern unsafe std.basic_string* ConstructString(std.basic_string* param0);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* ConstructString(std.ScopedValue* param0, std.ScopedValue* param1);
+    public static extern unsafe std.basic_string* ConstructString(std.basic_string* param0, std.basic_string* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe void DestroyString(std.ScopedValue* param0);
+    public static extern unsafe void DestroyString(std.basic_string* param0);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* AppendString(std.ScopedValue* param0, sbyte* param1);
+    public static extern unsafe std.basic_string* AppendString(std.basic_string* param0, sbyte* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe void ClearString(std.ScopedValue* param0);
+    public static extern unsafe void ClearString(std.basic_string* param0);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe sbyte* c_str(std.ScopedValue* param0);
+    public static extern unsafe sbyte* c_str(std.basic_string* param0);
 
     [DllImport("KERNEL32.dll", SetLastError = true, CallingConvention = CallingConvention.StdCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
@@ -192,93 +192,93 @@ internal partial class Module1
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* ConstructString(std.ScopedValue* param0, sbyte* param1);
+    public static extern unsafe std.basic_string* ConstructString(std.basic_string* param0, sbyte* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* AssignString(std.ScopedValue* param0, std.ScopedValue* param1);
+    public static extern unsafe std.basic_string* AssignString(std.basic_string* param0, std.basic_string* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* AssignString(std.ScopedValue* param0, sbyte* param1);
+    public static extern unsafe std.basic_string* AssignString(std.basic_string* param0, sbyte* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* AssignString(std.ScopedValue* param0, sbyte param1);
+    public static extern unsafe std.basic_string* AssignString(std.basic_string* param0, sbyte param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* AddToString(std.ScopedValue* param0, std.ScopedValue* param1);
+    public static extern unsafe std.basic_string* AddToString(std.basic_string* param0, std.basic_string* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* AddToString(std.ScopedValue* param0, sbyte* param1);
+    public static extern unsafe std.basic_string* AddToString(std.basic_string* param0, sbyte* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* AddToString(std.ScopedValue* param0, sbyte param1);
+    public static extern unsafe std.basic_string* AddToString(std.basic_string* param0, sbyte param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ae* BeginIterator(std.ScopedValue* param0, std.ae* param1);
+    public static extern unsafe std.ae* BeginIterator(std.basic_string* param0, std.ae* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ae* EndIterator(std.ScopedValue* param0, std.ae* param1);
+    public static extern unsafe std.ae* EndIterator(std.basic_string* param0, std.ae* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe sbyte* CharAt(std.ScopedValue* param0, uint param1);
+    public static extern unsafe sbyte* CharAt(std.basic_string* param0, uint param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe uint GetLength(std.ScopedValue* param0);
+    public static extern unsafe uint GetLength(std.basic_string* param0);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
     [return: MarshalAs(UnmanagedType.U1)]
-    public static extern unsafe bool IsStringEmpty(std.ScopedValue* param0);
+    public static extern unsafe bool IsStringEmpty(std.basic_string* param0);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.CopyOnlyValue* ConstructAllocator(std.CopyOnlyValue* param0);
+    public static extern unsafe std.char_allocator* ConstructAllocator(std.char_allocator* param0);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe sbyte* GetData(std.ScopedValue* param0);
+    public static extern unsafe sbyte* GetData(std.basic_string* param0);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe void Deallocate(std.CopyOnlyValue* param0, sbyte* param1, uint param2);
+    public static extern unsafe void Deallocate(std.char_allocator* param0, sbyte* param1, uint param2);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe sbyte* Allocate(std.CopyOnlyValue* param0, uint param1);
+    public static extern unsafe sbyte* Allocate(std.char_allocator* param0, uint param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe uint MaxSize(std.CopyOnlyValue* param0);
+    public static extern unsafe uint MaxSize(std.char_allocator* param0);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe void MoveString(std.ScopedValue* param0, std.ScopedValue* param1);
+    public static extern unsafe void MoveString(std.basic_string* param0, std.basic_string* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
@@ -304,12 +304,12 @@ internal partial class Module1
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
     [return: MarshalAs(UnmanagedType.U1)]
-    public static extern unsafe bool CompareStrings(std.ScopedValue* param0, std.ScopedValue* param1);
+    public static extern unsafe bool CompareStrings(std.basic_string* param0, std.basic_string* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* ConcatStrings(std.ScopedValue* param0, std.ScopedValue* param1, sbyte param2);
+    public static extern unsafe std.basic_string* ConcatStrings(std.basic_string* param0, std.basic_string* param1, sbyte param2);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
@@ -325,7 +325,7 @@ internal partial class Module1
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
     [return: MarshalAs(UnmanagedType.U1)]
-    public static extern unsafe bool StringEquals(std.ScopedValue* param0, sbyte* param1);
+    public static extern unsafe bool StringEquals(std.basic_string* param0, sbyte* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
@@ -339,17 +339,17 @@ internal partial class Module1
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe uint GetSize(std.ScopedValue* param0);
+    public static extern unsafe uint GetSize(std.basic_string* param0);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe uint FindInString(std.ScopedValue* param0, sbyte* param1, uint param2);
+    public static extern unsafe uint FindInString(std.basic_string* param0, sbyte* param1, uint param2);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* CopySubstring(std.ScopedValue* param0, std.ScopedValue* param1, uint param2, uint param3);
+    public static extern unsafe std.basic_string* CopySubstring(std.basic_string* param0, std.basic_string* param1, uint param2, uint param3);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
@@ -394,27 +394,27 @@ internal partial class Module1
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* ReplaceRange(std.ScopedValue* param0, uint param1, uint param2, sbyte* param3);
+    public static extern unsafe std.basic_string* ReplaceRange(std.basic_string* param0, uint param1, uint param2, sbyte* param3);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ad* ConstructAllocatorFrom(std.ad* param0, std.CopyOnlyValue* param1);
+    public static extern unsafe std.ad* ConstructAllocatorFrom(std.ad* param0, std.char_allocator* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* AppendString(std.ScopedValue* param0, uint param1, sbyte param2);
+    public static extern unsafe std.basic_string* AppendString(std.basic_string* param0, uint param1, sbyte param2);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe void TidyString(std.ScopedValue* param0, [MarshalAs(UnmanagedType.U1)] bool param1, uint param2);
+    public static extern unsafe void TidyString(std.basic_string* param0, [MarshalAs(UnmanagedType.U1)] bool param1, uint param2);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe void EraseFrom(std.ScopedValue* param0, uint param1);
+    public static extern unsafe void EraseFrom(std.basic_string* param0, uint param1);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
@@ -422,7 +422,7 @@ internal partial class Module1
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe int RedirectToeNativ(std.ScopedValue* param0, uint* param1, sbyte** param2, int param3);
+    public static extern unsafe int RedirectToeNativ(std.basic_string* param0, uint* param1, sbyte** param2, int param3);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.StdCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
@@ -431,37 +431,37 @@ internal partial class Module1
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe int RedirectTo(std.ScopedValue* param0, uint* param1, sbyte** param2, int param3);
+    public static extern unsafe int RedirectTo(std.basic_string* param0, uint* param1, sbyte** param2, int param3);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* ConcatStrings(std.ScopedValue* param0, std.ScopedValue* param1, sbyte* param2);
+    public static extern unsafe std.basic_string* ConcatStrings(std.basic_string* param0, std.basic_string* param1, sbyte* param2);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* ConcatStrings(std.ScopedValue* param0, std.ScopedValue* param1, std.ScopedValue* param2);
+    public static extern unsafe std.basic_string* ConcatStrings(std.basic_string* param0, std.basic_string* param1, std.basic_string* param2);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe void DestroyStream(std.cu* param0);
+    public static extern unsafe void DestroyStream(std.stringstream* param0);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* AppendString(std.ScopedValue* param0, std.ScopedValue* param1);
+    public static extern unsafe std.basic_string* AppendString(std.basic_string* param0, std.basic_string* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* ReplaceRange(std.ScopedValue* param0, uint param1, uint param2, sbyte* param3, uint param4);
+    public static extern unsafe std.basic_string* ReplaceRange(std.basic_string* param0, uint param1, uint param2, sbyte* param3, uint param4);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe uint FindInString(std.ScopedValue* param0, std.ScopedValue* param1, uint param2);
+    public static extern unsafe uint FindInString(std.basic_string* param0, std.basic_string* param1, uint param2);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
@@ -471,12 +471,12 @@ internal partial class Module1
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.cu* ConstructStream(std.cu* param0, int param1, int param2);
+    public static extern unsafe std.stringstream* ConstructStream(std.stringstream* param0, int param1, int param2);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* GetStreamString(std.cu* param0, std.ScopedValue* param1);
+    public static extern unsafe std.basic_string* GetStreamString(std.stringstream* param0, std.basic_string* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
@@ -486,32 +486,32 @@ internal partial class Module1
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe void DestroyOutputStream(std.ct* param0);
+    public static extern unsafe void DestroyOutputStream(std.ostringstream* param0);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* ReplaceRange(std.ScopedValue* param0, uint param1, uint param2, std.ScopedValue* param3);
+    public static extern unsafe std.basic_string* ReplaceRange(std.basic_string* param0, uint param1, uint param2, std.basic_string* param3);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.x* BeginIterator(std.ScopedValue* param0, std.x* param1);
+    public static extern unsafe std.x* BeginIterator(std.basic_string* param0, std.x* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.x* EndIterator(std.ScopedValue* param0, std.x* param1);
+    public static extern unsafe std.x* EndIterator(std.basic_string* param0, std.x* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe uint FindLast(std.ScopedValue* param0, sbyte* param1, uint param2);
+    public static extern unsafe uint FindLast(std.basic_string* param0, sbyte* param1, uint param2);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe int CompareRange(std.ScopedValue* param0, uint param1, uint param2, sbyte* param3);
+    public static extern unsafe int CompareRange(std.basic_string* param0, uint param1, uint param2, sbyte* param3);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
@@ -521,7 +521,7 @@ internal partial class Module1
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ct* ConstructOutputStream(std.ct* param0, std.ScopedValue* param1, int param2, int param3);
+    public static extern unsafe std.ostringstream* ConstructOutputStream(std.ostringstream* param0, std.basic_string* param1, int param2, int param3);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.StdCall)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
@@ -565,7 +565,7 @@ internal partial class Module1
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* ConcatStrings(std.ScopedValue* param0, sbyte* param1, std.ScopedValue* param2);
+    public static extern unsafe std.basic_string* ConcatStrings(std.basic_string* param0, sbyte* param1, std.basic_string* param2);
 
     [MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
     [SuppressUnmanagedCodeSecurity]
@@ -645,10 +645,10 @@ internal partial class Module1
     {
         // The message string sits 12 bytes into the logic_error object. The returned pointer
         // belongs to that object.
-        return c_str((std.ScopedValue*)((byte*)e + 12));
+        return c_str((std.basic_string*)((byte*)e + 12));
     }
 
-    internal static unsafe uint S2DWORD(std.ScopedValue* rString)
+    internal static unsafe uint S2DWORD(std.basic_string* rString)
     {
         // atoi reads leading decimal digits and gives 0 when there are none. A negative result
         // becomes a large unsigned value, so "-1" gives 4294967295.
@@ -663,7 +663,7 @@ internal partial class Module1
     internal static unsafe bool AppendHeaderBody(CHTTPHeader* e, sbyte* pData, uint ulSize)
     {
         uint val;
-        std.bj* body;
+        std.char_vector* body;
         // Body bytes are appended one at a time, and only while the flag at offset 28 is clear.
         // Once it is set, nothing is appended and false is returned. aad decides the result after
         // appending.
@@ -673,10 +673,10 @@ internal partial class Module1
             // A zero ulSize appends nothing but still reaches aad.
             if ((val < ulSize))
             {
-                body = (std.bj*)((byte*)e + 4);
+                body = (std.char_vector*)((byte*)e + 4);
                 do
                 {
-                    aau(body, pData + val);
+                    AppendByte(body, pData + val);
                     val += 1U;
                 } while ((val < ulSize));
             }
@@ -704,23 +704,23 @@ internal partial class Module1
     }
 
     [return: MarshalAs(UnmanagedType.U1)]
-    internal static unsafe bool HasNoValue(CHTTPHeader* e)
+    internal static unsafe bool HasValue(CHTTPHeader* e)
     {
-        // Returns true when the string at offset 148 is not empty, despite what the name says.
-        return !IsStringEmpty((std.ScopedValue*)((byte*)e + 148));
+        // Returns true when the string at offset 148 is not empty.
+        return !IsStringEmpty((std.basic_string*)((byte*)e + 148));
     }
 
-    internal static unsafe std.ScopedValue* GetNameField(CHTTPHeader* e)
+    internal static unsafe std.basic_string* GetNameField(CHTTPHeader* e)
     {
-        return (std.ScopedValue*)((byte*)e + 176);
+        return (std.basic_string*)((byte*)e + 176);
     }
 
-    internal static unsafe std.ScopedValue* GetValueField(CHTTPHeader* e)
+    internal static unsafe std.basic_string* GetValueField(CHTTPHeader* e)
     {
-        return (std.ScopedValue*)((byte*)e + 204);
+        return (std.basic_string*)((byte*)e + 204);
     }
 
-    internal static unsafe std.bk* GetBufferBegin(std.bj* e, std.bk* s)
+    internal static unsafe std.bk* GetBufferBegin(std.char_vector* e, std.bk* s)
     {
         sbyte* first = *(sbyte**)((byte*)e + 12);
         *(int*)s = 0;
@@ -736,7 +736,7 @@ internal partial class Module1
         return s;
     }
 
-    internal static unsafe std.bk* GetBufferEnd(std.bj* e, std.bk* s)
+    internal static unsafe std.bk* GetBufferEnd(std.char_vector* e, std.bk* s)
     {
         sbyte* last = *(sbyte**)((byte*)e + 16);
         *(int*)s = 0;
@@ -751,7 +751,7 @@ internal partial class Module1
         return s;
     }
 
-    internal static unsafe void PopLastByte(std.bj* e)
+    internal static unsafe void PopLastByte(std.char_vector* e)
     {
         uint last = *(uint*)((byte*)e + 16);
         // Removes one byte only when the buffer is not empty, so popping an empty buffer leaves it
@@ -791,7 +791,7 @@ internal partial class Module1
         delete(*(void**)e);
     }
 
-    internal static unsafe std.ba* GetBufferBegin(std.bj* e, std.ba* s)
+    internal static unsafe std.ba* GetBufferBegin(std.char_vector* e, std.ba* s)
     {
         sbyte* first = *(sbyte**)((byte*)e + 12);
         *(int*)s = 0;
@@ -806,7 +806,7 @@ internal partial class Module1
         return s;
     }
 
-    internal static unsafe std.ba* GetBufferEnd(std.bj* e, std.ba* s)
+    internal static unsafe std.ba* GetBufferEnd(std.char_vector* e, std.ba* s)
     {
         sbyte* last = *(sbyte**)((byte*)e + 16);
         *(int*)s = 0;
@@ -821,7 +821,7 @@ internal partial class Module1
     }
 
     [return: MarshalAs(UnmanagedType.U1)]
-    internal static unsafe bool AllocateBuffer(std.bj* e, uint _Capacity)
+    internal static unsafe bool AllocateBuffer(std.char_vector* e, uint _Capacity)
     {
         *(int*)((byte*)e + 12) = 0;
         *(int*)((byte*)e + 16) = 0;
@@ -830,7 +830,7 @@ internal partial class Module1
         {
             return false;
         }
-        std.CopyOnlyValue* allocator = (std.CopyOnlyValue*)((byte*)e + 8);
+        std.char_allocator* allocator = (std.char_allocator*)((byte*)e + 8);
         // Capacities above the allocator's MaxSize go to acf before Allocate is reached.
         if (MaxSize(allocator) < _Capacity)
         {
@@ -843,7 +843,7 @@ internal partial class Module1
         return true;
     }
 
-    internal static unsafe void ReleaseBuffer(std.bj* e)
+    internal static unsafe void ReleaseBuffer(std.char_vector* e)
     {
         uint first = *(uint*)((byte*)e + 12);
         // Deallocation uses the full capacity (end minus first), not the used length, because that
@@ -851,14 +851,14 @@ internal partial class Module1
         // still reset afterwards.
         if (first != 0U)
         {
-            Deallocate((std.CopyOnlyValue*)((byte*)e + 8), (sbyte*)first, *(uint*)((byte*)e + 20) - first);
+            Deallocate((std.char_allocator*)((byte*)e + 8), (sbyte*)first, *(uint*)((byte*)e + 20) - first);
         }
         *(int*)((byte*)e + 12) = 0;
         *(int*)((byte*)e + 16) = 0;
         *(int*)((byte*)e + 20) = 0;
     }
 
-    internal static unsafe sbyte* FillBytes(std.bj* e, sbyte* _Ptr, uint _Count, sbyte* _Val)
+    internal static unsafe sbyte* FillBytes(std.char_vector* e, sbyte* _Ptr, uint _Count, sbyte* _Val)
     {
         sbyte* dest = _Ptr;
         uint count = _Count;
@@ -880,9 +880,9 @@ internal partial class Module1
         delete(*(void**)e);
     }
 
-    internal static unsafe std.ScopedValue* GetNodeValue(std.bq._Node* _Pnode)
+    internal static unsafe std.basic_string* GetNodeValue(std.bq._Node* _Pnode)
     {
-        return (std.ScopedValue*)((byte*)_Pnode + 12);
+        return (std.basic_string*)((byte*)_Pnode + 12);
     }
 
     internal static unsafe std.bb.iterator* GetHeadIterator(std.bb* e, std.bb.iterator* s)
@@ -905,13 +905,13 @@ internal partial class Module1
     }
 
     [return: MarshalAs(UnmanagedType.U1)]
-    internal static unsafe bool AreEqual(std.bg* e, std.ScopedValue* _Left, std.ScopedValue* _Right)
+    internal static unsafe bool AreEqual(std.bg* e, std.basic_string* _Left, std.basic_string* _Right)
     {
         return CompareStrings(_Left, _Right);
     }
 
     [return: MarshalAs(UnmanagedType.U1)]
-    internal static unsafe bool AllocateEntries(std.bi* e, uint _Capacity)
+    internal static unsafe bool AllocateEntries(std.string_vector* e, uint _Capacity)
     {
         *(int*)((byte*)e + 12) = 0;
         *(int*)((byte*)e + 16) = 0;
@@ -927,14 +927,14 @@ internal partial class Module1
         {
             acu();
         }
-        std.ScopedValue* entries = acr((std.PlaceholderValue*)((byte*)e + 8), _Capacity);
-        *(std.ScopedValue**)((byte*)e + 12) = entries;
-        *(std.ScopedValue**)((byte*)e + 16) = entries;
+        std.basic_string* entries = AllocateStrings((std.string_allocator*)((byte*)e + 8), _Capacity);
+        *(std.basic_string**)((byte*)e + 12) = entries;
+        *(std.basic_string**)((byte*)e + 16) = entries;
         *(byte**)((byte*)e + 20) = (byte*)entries + _Capacity * 28U;
         return true;
     }
 
-    internal static unsafe void ReleaseEntries(std.bi* e)
+    internal static unsafe void ReleaseEntries(std.string_vector* e)
     {
         // Each used entry (first up to last) is destroyed before the block is freed. The slots
         // between last and the capacity end were never constructed.
@@ -947,7 +947,7 @@ internal partial class Module1
             {
                 do
                 {
-                    DestroyString((std.ScopedValue*)current);
+                    DestroyString((std.basic_string*)current);
                     current += 28;
                 } while (current != last);
             }
@@ -998,29 +998,29 @@ internal partial class Module1
         return (std.bq._Node**)((byte*)_Pnode + 8);
     }
 
-    internal static unsafe std.ScopedValue* AsString(std.bl* _Val)
+    internal static unsafe std.basic_string* AsString(std.bl* _Val)
     {
-        return (std.ScopedValue*)_Val;
+        return (std.basic_string*)_Val;
     }
 
-    internal static unsafe void DeallocateNode(std.bu* e, std.bq._Node* _Ptr, uint __unnamed001)
-    {
-        delete((void*)_Ptr);
-    }
-
-    internal static unsafe void DeallocateValues(std.PlaceholderValue* e, std.ScopedValue* _Ptr, uint __unnamed001)
+    internal static unsafe void DeallocateNode(std.bu* e, std.bq._Node* _Ptr, uint count)
     {
         delete((void*)_Ptr);
     }
 
-    internal static unsafe void DestroyRange(std.bi* e, std.ScopedValue* _First, std.ScopedValue* _Last)
+    internal static unsafe void DeallocateValues(std.string_allocator* e, std.basic_string* _Ptr, uint count)
+    {
+        delete((void*)_Ptr);
+    }
+
+    internal static unsafe void DestroyRange(std.string_vector* e, std.basic_string* _First, std.basic_string* _Last)
     {
         byte* current = (byte*)_First;
         if (_First != _Last)
         {
             do
             {
-                DestroyString((std.ScopedValue*)current);
+                DestroyString((std.basic_string*)current);
                 current += 28;
             } while (current != (byte*)_Last);
         }
@@ -1028,13 +1028,13 @@ internal partial class Module1
 
     internal static unsafe std.bb.const_iterator* AdvanceIterator(std.bb.const_iterator* e)
     {
-        ade(e);
+        IncrementIterator(e);
         return e;
     }
 
     internal static unsafe std.bb.const_iterator* RetreatIterator(std.bb.const_iterator* e)
     {
-        adc(e);
+        DecrementIterator(e);
         return e;
     }
 
@@ -1043,7 +1043,7 @@ internal partial class Module1
         return (sbyte*)_Pnode + 68;
     }
 
-    internal static unsafe sbyte* MoveRangeToBuffer(std.bj* e, sbyte* _First, sbyte* _Last, sbyte* _Ptr)
+    internal static unsafe sbyte* MoveRangeToBuffer(std.char_vector* e, sbyte* _First, sbyte* _Last, sbyte* _Ptr)
     {
         // Returns the position just past the copied bytes. An empty range copies nothing and
         // returns _Ptr.
@@ -1073,12 +1073,12 @@ internal partial class Module1
         return result;
     }
 
-    internal static unsafe std.ScopedValue* MoveElementsBackward(std.ScopedValue* _First, std.ScopedValue* _Last, std.ScopedValue* _Dest)
+    internal static unsafe std.basic_string* MoveElementsBackward(std.basic_string* _First, std.basic_string* _Last, std.basic_string* _Dest)
     {
         // Returns the new start of the moved range, which lies one element count below _Dest. The
         // count is rounded to whole 28-byte entries. For example, three entries (84 bytes) ending
         // at _Dest start 84 bytes below it.
-        std.ScopedValue* result = (std.ScopedValue*)((byte*)_Dest - ((byte*)_Last - (byte*)_First) / 28 * 28);
+        std.basic_string* result = (std.basic_string*)((byte*)_Dest - ((byte*)_Last - (byte*)_First) / 28 * 28);
         byte* current = (byte*)_Last;
         if ((_First != _Last))
         {
@@ -1089,7 +1089,7 @@ internal partial class Module1
             do
             {
                 current -= 28;
-                MoveString((std.ScopedValue*)(current + offset), (std.ScopedValue*)current);
+                MoveString((std.basic_string*)(current + offset), (std.basic_string*)current);
             } while ((current != (byte*)_First));
         }
         return result;
@@ -1110,9 +1110,9 @@ internal partial class Module1
     /// The string is constructed in place only when _Ptr is not null. If construction throws, the
     /// finally block runs the placement delete, which does nothing here.
     /// </summary>
-    internal static unsafe void ConstructValue(std.PlaceholderValue* e, std.ScopedValue* _Ptr, std.ScopedValue* _Val)
+    internal static unsafe void ConstructValue(std.string_allocator* e, std.basic_string* _Ptr, std.basic_string* _Val)
     {
-        std.ScopedValue* target = _Ptr;
+        std.basic_string* target = _Ptr;
         void* place = (void*)_Ptr;
         bool constructed = false;
         try
@@ -1132,11 +1132,11 @@ internal partial class Module1
         }
     }
 
-    internal static unsafe void SetField(CHTTPHelper* e, std.ScopedValue* rField, std.ScopedValue* rData)
+    internal static unsafe void SetField(CHTTPHelper* e, std.basic_string* rField, std.basic_string* rData)
     {
-        // Inserts the field if it is missing (through aay) and then overwrites its value with
-        // rData.
-        AssignString(aay((std.bh*)((byte*)e + 68), rField), rData);
+        // Inserts the field if it is missing (through FindOrInsert) and then overwrites its value
+        // with rData.
+        AssignString(FindOrInsert((std.bh*)((byte*)e + 68), rField), rData);
     }
 
     /// <summary>
@@ -1163,9 +1163,9 @@ internal partial class Module1
         return _time64(_Time);
     }
 
-    internal static unsafe std.bc* GetEntriesBegin(std.bi* e, std.bc* s)
+    internal static unsafe std.string_vector_iterator* GetEntriesBegin(std.string_vector* e, std.string_vector_iterator* s)
     {
-        std.ScopedValue* first = *(std.ScopedValue**)((byte*)e + 12);
+        std.basic_string* first = *(std.basic_string**)((byte*)e + 12);
         *(int*)s = 0;
         // The entry array has the same invariant as the byte buffer: first must not lie past last.
         if (!((uint)first <= *(uint*)((byte*)e + 16)))
@@ -1173,13 +1173,13 @@ internal partial class Module1
             _invalid_parameter_noinfo();
         }
         *(int*)s = *(int*)e;
-        *(std.ScopedValue**)((byte*)s + 4) = first;
+        *(std.basic_string**)((byte*)s + 4) = first;
         return s;
     }
 
-    internal static unsafe std.bc* GetEntriesEnd(std.bi* e, std.bc* s)
+    internal static unsafe std.string_vector_iterator* GetEntriesEnd(std.string_vector* e, std.string_vector_iterator* s)
     {
-        std.ScopedValue* last = *(std.ScopedValue**)((byte*)e + 16);
+        std.basic_string* last = *(std.basic_string**)((byte*)e + 16);
         *(int*)s = 0;
         // The entry array end iterator is only produced when first does not lie past last.
         if (!(*(uint*)((byte*)e + 12) <= (uint)last))
@@ -1187,22 +1187,21 @@ internal partial class Module1
             _invalid_parameter_noinfo();
         }
         *(int*)s = *(int*)e;
-        *(std.ScopedValue**)((byte*)s + 4) = last;
+        *(std.basic_string**)((byte*)s + 4) = last;
         return s;
     }
 
-    internal static unsafe void MarshalString(string s, std.ScopedValue* os)
+    internal static unsafe void MarshalString(string s, std.basic_string* os)
     {
         sbyte* retVal;
         // StringToHGlobalAnsi converts using the system ANSI code page, so characters with no
         // mapping are replaced. A null string gives a null pointer.
-        IntPtr stateVal = Marshal.StringToHGlobalAnsi(s);
-        retVal = (sbyte*)stateVal.ToPointer();
+        IntPtr ansiCopy = Marshal.StringToHGlobalAnsi(s);
+        retVal = (sbyte*)ansiCopy.ToPointer();
         AssignString(os, retVal);
-        IntPtr arg_4E_0 = new IntPtr((void*)retVal);
         // The temporary ANSI copy is freed after AssignString has copied it into the native
         // string, so the native string must not keep this pointer.
-        Marshal.FreeHGlobal(arg_4E_0);
+        Marshal.FreeHGlobal(new IntPtr((void*)retVal));
     }
 
     internal static unsafe void DeleteStored(std.es* e)
@@ -1225,7 +1224,7 @@ internal partial class Module1
         return (std.et._Node**)((byte*)_Pnode + 8);
     }
 
-    internal static unsafe void DeallocateNode(std.eu* e, std.et._Node* _Ptr, uint __unnamed001)
+    internal static unsafe void DeallocateNode(std.eu* e, std.et._Node* _Ptr, uint count)
     {
         delete((void*)_Ptr);
     }
@@ -1259,7 +1258,7 @@ internal partial class Module1
             {
                 EraseSubtree(e, *(std.et._Node**)((byte*)node + 8));
                 node = *(std.et._Node**)node;
-                DestroyString((std.ScopedValue*)((byte*)_Rootnode + 12));
+                DestroyString((std.basic_string*)((byte*)_Rootnode + 12));
                 delete((void*)_Rootnode);
                 _Rootnode = node;
             } while (*((sbyte*)node + 41) == 0);
@@ -1268,7 +1267,7 @@ internal partial class Module1
 
     internal static unsafe void DestroyNodeValue(std.eu* e, std.et._Node* _Ptr)
     {
-        DestroyString((std.ScopedValue*)((byte*)_Ptr + 12));
+        DestroyString((std.basic_string*)((byte*)_Ptr + 12));
     }
 
     internal static unsafe uint FormatMessage(uint dwFlags, void* lpSource, uint dwMessageId, uint dwLanguageId, sbyte* lpBuffer, uint nSize, sbyte** Arguments)
@@ -1298,7 +1297,7 @@ internal partial class Module1
     {
         // Compares the characters case-insensitively. Each one goes through toupper as an unsigned
         // byte, so values above 127 are not passed as negative ints.
-        return unchecked((byte)((toupper((byte)ch1) == toupper((byte)ch2)) ? 1 : 0)) != 0;
+        return toupper((byte)ch1) == toupper((byte)ch2);
     }
 
     /// <summary>
@@ -1417,37 +1416,38 @@ internal partial class Module1
 
     internal static void ResetDomainProgress()
     {
-        DomainProgress = (b.Progress.State)0;
+        DomainProgress = (CrtImplementationDetails.Progress.State)0;
     }
 
     internal static void ResetShutdownProgress()
     {
-        ShutdownProgress = (b.Progress.State)0;
+        ShutdownProgress = (CrtImplementationDetails.Progress.State)0;
     }
 
     internal static void ResetThreadProgress()
     {
-        ThreadProgress = (b.Progress.State)0;
+        ThreadProgress = (CrtImplementationDetails.Progress.State)0;
     }
 
     internal static void ResetStartupProgress()
     {
-        StartupProgress = (b.Progress.State)0;
+        StartupProgress = (CrtImplementationDetails.Progress.State)0;
     }
 
-    internal static unsafe void OnInitializeFailed(b.LanguageSupport* e)
+    internal static unsafe void OnInitializeFailed(CrtImplementationDetails.LanguageSupport* e)
     {
-        // The message is stored before agi runs, so a failure in agi reports which stage broke.
-        SetHandleMessage((fs*)e, "The C++ module failed to load while attempting to initialize the default appdomain.\n");
-        agi();
+        // The message is stored before InitializeDefaultAppDomain runs, so a failure in it reports
+        // which stage broke.
+        SetHandleMessage((MessageHandle*)e, "The C++ module failed to load while attempting to initialize the default appdomain.\n");
+        InitializeDefaultAppDomain();
     }
 
     [DebuggerStepThrough]
-    internal static unsafe void RegisterUnloadEvents(b.LanguageSupport* e)
+    internal static unsafe void RegisterUnloadEvents(CrtImplementationDetails.LanguageSupport* e)
     {
         // The message is set before registration so a failure to register is reported with this
         // text.
-        SetHandleMessage((fs*)e, "The C++ module failed to load during registration for the unload events.\n");
+        SetHandleMessage((MessageHandle*)e, "The C++ module failed to load during registration for the unload events.\n");
         RegisterUnloadHandler(new EventHandler(OnAppExit));
     }
 
@@ -1479,13 +1479,13 @@ internal partial class Module1
     {
         // Runs at most once per registration. The Interlocked.Exchange on ExitGuard lets only the
         // first caller through, even when several unload events fire. agz runs only when this
-        // decrement of yw brings it to zero.
+        // decrement of LoadedModuleCount brings it to zero.
         if (((ExitRegistered != 0) && (Interlocked.Exchange(ref ExitGuard, 1) == 0)))
         {
             bool success;
             // The decrement happens before the callbacks run, so a failure inside them cannot
-            // leave yw raised.
-            success = (Interlocked.Decrement(ref yw) == 0);
+            // leave LoadedModuleCount raised.
+            success = (Interlocked.Decrement(ref LoadedModuleCount) == 0);
             RunAppExitCallback();
             if (success)
             {
@@ -1496,14 +1496,14 @@ internal partial class Module1
 
     [DebuggerStepThrough]
     [ReliabilityContract(Consistency.WillNotCorruptState, Cer.Success)]
-    internal unsafe static void OnRegistrationFailed(b.LanguageSupport* e, Exception innerException)
+    internal unsafe static void OnRegistrationFailed(CrtImplementationDetails.LanguageSupport* e, Exception innerException)
     {
         bool success;
         try
         {
             // This mirrors OnAppExit for a failed registration. Any exception from the cleanup is
             // wrapped together with the original failure, so neither one is lost.
-            success = (Interlocked.Decrement(ref yw) == 0);
+            success = (Interlocked.Decrement(ref LoadedModuleCount) == 0);
             RunAppExitCallback();
             if (success)
             {
@@ -1522,7 +1522,7 @@ internal partial class Module1
 
     [DebuggerStepThrough]
     [ReliabilityContract(Consistency.WillNotCorruptState, Cer.Success)]
-    internal unsafe static void InitializeModule(b.LanguageSupport* e)
+    internal unsafe static void InitializeModule(CrtImplementationDetails.LanguageSupport* e)
     {
         bool oldHandlingState = false;
         RuntimeHelpers.PrepareConstrainedRegions();
@@ -1530,7 +1530,7 @@ internal partial class Module1
         {
             // The handle message is set first so that a failure at any later step reports this
             // text.
-            SetHandleMessage((fs*)e, "The C++ module failed to load.\n");
+            SetHandleMessage((MessageHandle*)e, "The C++ module failed to load.\n");
             // The increment and the flag are set inside a finally block of a constrained region,
             // so a thread abort cannot separate them. The catch blocks undo the increment only
             // when the flag shows it happened.
@@ -1540,7 +1540,7 @@ internal partial class Module1
             }
             finally
             {
-                Interlocked.Increment(ref yw);
+                Interlocked.Increment(ref LoadedModuleCount);
                 oldHandlingState = true;
             }
             agw(e);
@@ -1553,7 +1553,7 @@ internal partial class Module1
             }
             // Every failure is rethrown as a module load exception carrying the message stored in
             // the handle at the moment of failure.
-            ThrowModuleLoadException(GetHandleMessage((fs*)e), exception);
+            ThrowModuleLoadException(GetHandleMessage((MessageHandle*)e), exception);
         }
         catch
         {
@@ -1561,23 +1561,23 @@ internal partial class Module1
             {
                 OnRegistrationFailed(e, null);
             }
-            ThrowModuleLoadException(GetHandleMessage((fs*)e), (Exception)null);
+            ThrowModuleLoadException(GetHandleMessage((MessageHandle*)e), (Exception)null);
         }
     }
 
-    internal unsafe static b.LanguageSupport* CreateHandle(b.LanguageSupport* e)
+    internal unsafe static CrtImplementationDetails.LanguageSupport* CreateHandle(CrtImplementationDetails.LanguageSupport* e)
     {
-        AllocateHandle((fs*)e);
+        AllocateHandle((MessageHandle*)e);
         return e;
     }
 
-    internal unsafe static void ReleaseHandle(b.LanguageSupport* e)
+    internal unsafe static void ReleaseHandle(CrtImplementationDetails.LanguageSupport* e)
     {
-        FreeHandle((fs*)e);
+        FreeHandle((MessageHandle*)e);
     }
 
     [DebuggerStepThrough]
-    internal unsafe static fs* AllocateHandle(fs* e)
+    internal unsafe static MessageHandle* AllocateHandle(MessageHandle* e)
     {
         // The handle starts with a null target and later holds the current failure message.
         // FreeHandle must be called once, and the slot is then cleared.
@@ -1587,7 +1587,7 @@ internal partial class Module1
     }
 
     [DebuggerStepThrough]
-    internal unsafe static void FreeHandle(fs* e)
+    internal unsafe static void FreeHandle(MessageHandle* e)
     {
         IntPtr pHandle = new IntPtr(*(void**)e);
         GCHandle handle = (GCHandle)pHandle;
@@ -1598,7 +1598,7 @@ internal partial class Module1
     }
 
     [DebuggerStepThrough]
-    internal unsafe static fs* SetHandleMessage(fs* e, string t)
+    internal unsafe static MessageHandle* SetHandleMessage(MessageHandle* e, string t)
     {
         IntPtr pHandle = new IntPtr(*(void**)e);
         GCHandle handle = (GCHandle)pHandle;
@@ -1606,7 +1606,7 @@ internal partial class Module1
         return e;
     }
 
-    internal unsafe static string GetHandleMessage(fs* e)
+    internal unsafe static string GetHandleMessage(MessageHandle* e)
     {
         IntPtr pHandle = new IntPtr(*(void**)e);
         GCHandle handle = (GCHandle)pHandle;
@@ -1614,7 +1614,7 @@ internal partial class Module1
     }
 
     [SpecialName]
-    internal unsafe static std.CopyOnlyValue* ConstructAllocator(std.CopyOnlyValue* e, std.CopyOnlyValue* s)
+    internal unsafe static std.char_allocator* ConstructAllocator(std.char_allocator* e, std.char_allocator* s)
     {
         return e;
     }
@@ -1636,7 +1636,7 @@ internal partial class Module1
     [return: MarshalAs(UnmanagedType.U1)]
     internal static bool HasStateObject()
     {
-        return ahn() != null;
+        return FetchStateObject() != null;
     }
 
     [DebuggerStepThrough]
@@ -1648,7 +1648,7 @@ internal partial class Module1
         {
             object value = new object();
             StateHandle = null;
-            ahm(value);
+            SetStateObject(value);
             LockDepth = 0;
         }
         LockDepth = LockDepth + 1;
@@ -1663,7 +1663,7 @@ internal partial class Module1
         {
             // The monitor is entered only when the state object exists. The return value tells the
             // caller whether ExitStateLock must follow.
-            Monitor.Enter((object)ahn());
+            Monitor.Enter(FetchStateObject());
             result = true;
         }
         return result;
@@ -1676,7 +1676,7 @@ internal partial class Module1
         bool result = false;
         if (HasStateObject())
         {
-            Monitor.Exit((object)ahn());
+            Monitor.Exit(FetchStateObject());
             result = true;
         }
         return result;
@@ -1693,12 +1693,12 @@ internal partial class Module1
     [DebuggerStepThrough]
     internal static void ReleaseStateObject()
     {
-        // Each call undoes one EnsureStateObject. aho runs only when the depth falls to zero, so
-        // calls must stay balanced.
+        // Each call undoes one EnsureStateObject. ClearStateObject runs only when the depth falls to
+        // zero, so calls must stay balanced.
         LockDepth = LockDepth - 1;
         if ((LockDepth == 0))
         {
-            aho();
+            ClearStateObject();
         }
     }
 
@@ -1712,9 +1712,9 @@ internal partial class Module1
             // 128 bytes hold 32 four-byte entries, which is why the list size is 32. The begin and
             // end pointers start equal, so the list is empty, and they are stored encoded.
             IntPtr unmanagedOut = Marshal.AllocHGlobal(128);
-            zg = (delegate*<void>*)_encode_pointer(unmanagedOut.ToPointer());
-            zh = zg;
-            zf = 32U;
+            __onexitbegin_m = (delegate*<void>*)_encode_pointer(unmanagedOut.ToPointer());
+            __onexitend_m = __onexitbegin_m;
+            __exit_list_size = 32U;
             result = 1;
         }
         return result;
@@ -1740,7 +1740,7 @@ internal partial class Module1
     {
         // The module is found through a type that is defined in it, so tokens resolve against this
         // module and not the caller's.
-        return typeof(b.ThisModule).Module.ModuleHandle;
+        return typeof(CrtImplementationDetails.ThisModule).Module.ModuleHandle;
     }
 
     [DebuggerStepThrough]

@@ -7,9 +7,9 @@ using System.Security;
 
 namespace std
 {
-    internal struct CopyOnlyValue { }
-    internal struct PlaceholderValue { }
-    internal struct ScopedValue { }
+    internal struct char_allocator { }
+    internal struct string_allocator { }
+    internal struct basic_string { }
     internal struct aa { }
     internal struct ab { }
     internal struct ad { }
@@ -20,11 +20,11 @@ namespace std
         internal struct iterator { }
         internal struct const_iterator { }
     }
-    internal struct bc { }
+    internal struct string_vector_iterator { }
     internal struct bg { }
     internal struct bh { }
-    internal struct bi { }
-    internal struct bj { }
+    internal struct string_vector { }
+    internal struct char_vector { }
     internal struct bk { }
     internal struct bl { }
     internal struct bm { }
@@ -36,8 +36,8 @@ namespace std
     }
     internal struct br { }
     internal struct bu { }
-    internal struct ct { }
-    internal struct cu { }
+    internal struct ostringstream { }
+    internal struct stringstream { }
     internal struct eq { }
     internal struct es { }
     internal struct et
@@ -51,7 +51,7 @@ namespace std
     internal struct x { }
 }
 
-namespace b
+namespace CrtImplementationDetails
 {
     internal struct Progress
     {
@@ -64,7 +64,7 @@ namespace b
 internal struct CHTTPHeader { }
 internal struct CHTTPHelper { }
 internal struct _OutgoingDataManipulations { }
-internal struct fs { }
+internal struct MessageHandle { }
 internal enum __enative_startup_state { }
 internal struct _RTL_CRITICAL_SECTION { }
 internal struct _SECURITY_ATTRIBUTES { }
@@ -88,12 +88,12 @@ internal partial class Module1
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe void aau(std.bj* param0, sbyte* param1);
+    public static extern unsafe void AppendByte(std.char_vector* param0, sbyte* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* aay(std.bh* param0, std.ScopedValue* param1);
+    public static extern unsafe std.basic_string* FindOrInsert(std.bh* param0, std.basic_string* param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
@@ -108,7 +108,7 @@ internal partial class Module1
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe std.ScopedValue* acr(std.PlaceholderValue* param0, uint param1);
+    public static extern unsafe std.basic_string* AllocateStrings(std.string_allocator* param0, uint param1);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
@@ -118,12 +118,12 @@ internal partial class Module1
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe void ade(std.bb.const_iterator* param0);
+    public static extern unsafe void IncrementIterator(std.bb.const_iterator* param0);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe void adc(std.bb.const_iterator* param0);
+    public static extern unsafe void DecrementIterator(std.bb.const_iterator* param0);
 
     [return: MarshalAs(UnmanagedType.U1)]
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
@@ -140,12 +140,12 @@ internal partial class Module1
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern void agi();
+    public static extern void InitializeDefaultAppDomain();
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern unsafe void agw(b.LanguageSupport* param0);
+    public static extern unsafe void agw(CrtImplementationDetails.LanguageSupport* param0);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
@@ -155,17 +155,17 @@ internal partial class Module1
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern void ahm(object param0);
+    public static extern void SetStateObject(object param0);
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern ValueType ahn();
+    public static extern ValueType FetchStateObject();
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
     [SuppressUnmanagedCodeSecurity]
-    public static extern void aho();
+    public static extern void ClearStateObject();
 
     [DllImport("__Internal", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
     [MethodImpl(MethodImplOptions.Unmanaged)]
@@ -187,16 +187,16 @@ internal partial class Module1
     internal static bool yz;
 
     [FixedAddressValueType]
-    internal static int yw;
+    internal static int LoadedModuleCount;
 
     [FixedAddressValueType]
-    internal static uint zf;
+    internal static uint __exit_list_size;
 
     [FixedAddressValueType]
-    internal static unsafe delegate*<void>* zg;
+    internal static unsafe delegate*<void>* __onexitbegin_m;
 
     [FixedAddressValueType]
-    internal static unsafe delegate*<void>* zh;
+    internal static unsafe delegate*<void>* __onexitend_m;
 
     [FixedAddressValueType]
     internal static uint __native_dllmain_reason;
